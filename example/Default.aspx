@@ -11,5 +11,5 @@
         </Data>
     </asp:XmlDataSource>
     <asp:GridView ID="GridView1" runat="server" DataSourceID="Calls" />
-    <ui:usercontrols_ui_print_ascx runat="server" GridToPrint="GridView1" />
+    <ui:usercontrols_ui_print_ascx runat="server" GridToPrint="GridView1" GridToPrintClientID="" />
 </asp:Content>
