@@ -47,14 +47,14 @@ Public Class ui_Print
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        Dim grddetailClientId As String
+        Dim gridClientId As String
         ' This prefix only matches when the grid renders inside the content placeholder with this
         ' client-ID prefix. Elsewhere, set GridToPrintClientID.
-        grddetailClientId = "ctl00_CPH_HelpDesk_" & GridToPrint
+        gridClientId = "ctl00_CPH_HelpDesk_" & GridToPrint
 
         ' A non-empty explicit client ID always replaces the ID built from GridToPrint.
         If Not System.String.IsNullOrEmpty(GridToPrintClientID) Then
-            grddetailClientId = GridToPrintClientID
+            gridClientId = GridToPrintClientID
         End If
 
 
@@ -63,8 +63,8 @@ Public Class ui_Print
         Dim jsScript As New StringBuilder
         jsScript.AppendLine("function printGridContent()")
         jsScript.AppendLine("{")
-        jsScript.AppendLine(String.Format("document.getElementById('{0}').style.fontsize='10';", grddetailClientId))
-        jsScript.AppendLine(String.Format("var prtContent = document.getElementById('{0}');", grddetailClientId))
+        jsScript.AppendLine(String.Format("document.getElementById('{0}').style.fontsize='10';", gridClientId))
+        jsScript.AppendLine(String.Format("var prtContent = document.getElementById('{0}');", gridClientId))
         jsScript.AppendLine("var WinPrint = window.open('','','left=1,top=1, width=900px,height=600px,toolbar=0,scrollbars=0,status=0');")
         ' This copies the grid's parent markup, so the grid's sibling elements print too. Page
         ' stylesheets are not copied.
